@@ -116,6 +116,7 @@ Partial Class frm_Main
         resources.ApplyResources(Me.ListBox_ClipboardHistory, "ListBox_ClipboardHistory")
         Me.ListBox_ClipboardHistory.FormattingEnabled = True
         Me.ListBox_ClipboardHistory.Name = "ListBox_ClipboardHistory"
+        Me.ListBox_ClipboardHistory.SelectionMode = System.Windows.Forms.SelectionMode.MultiExtended
         '
         'ContextMenuStrip_ListBox_ClipboardHistory
         '
