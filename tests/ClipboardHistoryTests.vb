@@ -20,6 +20,10 @@ Public Class ClipboardHistoryTests
         Form.GetType().GetMethod(Handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Form, {Form, If(e, EventArgs.Empty)})
     End Sub
 
+    Private Shared Sub OpenMenu(ByVal Form As Object, ByVal Menu As String)
+        Raise(Form, Menu & "_Opening", New ComponentModel.CancelEventArgs())
+    End Sub
+
     Private Shared Function Items(ByVal Form As Object) As String()
         Return CType(Member(Form, "ListBox_ClipboardHistory"), ListBox).Items.Cast(Of String)().ToArray()
     End Function
@@ -123,12 +127,12 @@ Public Class ClipboardHistoryTests
         Dim Copy = Member(Form, "InZwischenablageKopierenToolStripMenuItem")
         Dim Delete = Member(Form, "MarkiertesItemLöschenToolStripMenuItem")
         List.Items.AddRange({"oben", "mitte", "unten"})
-        Raise(Form, "ContextMenuStrip_ListBox_ClipboardHistory_Opening", New ComponentModel.CancelEventArgs())
+        OpenMenu(Form, "ContextMenuStrip_ListBox_ClipboardHistory")
         Assert.False(Copy.Enabled)
         Assert.False(Delete.Enabled)
 
         List.SetSelected(1, True)
-        Raise(Form, "ContextMenuStrip_ListBox_ClipboardHistory_Opening", New ComponentModel.CancelEventArgs())
+        OpenMenu(Form, "ContextMenuStrip_ListBox_ClipboardHistory")
         Assert.True(Copy.Enabled)
         Copy.PerformClick()
         Assert.Equal("mitte", Clipboard.GetText())
@@ -138,7 +142,7 @@ Public Class ClipboardHistoryTests
         Assert.Equal("unten", Clipboard.GetText())
 
         List.SetSelected(0, True)
-        Raise(Form, "ContextMenuStrip_ListBox_ClipboardHistory_Opening", New ComponentModel.CancelEventArgs())
+        OpenMenu(Form, "ContextMenuStrip_ListBox_ClipboardHistory")
         Assert.False(Copy.Enabled)
         Assert.True(Delete.Enabled)
         Quit(Form)
@@ -180,7 +184,7 @@ Public Class ClipboardHistoryTests
         Assert.True(Form.Visible)
 
         Member(Form, "ListBox_ClipboardHistory").Items.AddRange({"neu", "alt"})
-        Raise(Form, "ContextMenuStrip_NotifyIcon_Opening", New ComponentModel.CancelEventArgs())
+        OpenMenu(Form, "ContextMenuStrip_NotifyIcon")
         Dim History = CType(Member(Form, "ClipboardHistoryToolStripMenuItem"), ToolStripMenuItem).DropDownItems.Cast(Of ToolStripItem)()
         Assert.Equal({"neu", "alt"}, History.Select(Function(Item) Item.Text))
         Assert.All(History, Sub(Item) Assert.NotNull(Item.Image))
