@@ -31,9 +31,9 @@ Friend NotInheritable Class frm_Main
     End Sub
 
     Private Sub frm_Main_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
-        ' Closing the window only hides it to the tray. The program really exits only after the
-        ' exit menu item has set the flag.
-        If IsReallyCloseAction = False Then
+        ' Closing the window only hides it to the tray. The program really exits after the exit
+        ' menu item has set the flag, or when the close comes from elsewhere, such as a log off.
+        If IsReallyCloseAction = False AndAlso e.CloseReason = CloseReason.UserClosing Then
             e.Cancel = True
             Me.Hide()
         Else
