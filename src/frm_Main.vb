@@ -149,7 +149,7 @@ Friend NotInheritable Class frm_Main
         Next
     End Sub
 
-    Private Sub DiesesItemLöschenToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MarkiertesItemLöschenToolStripMenuItem.Click
+    Private Sub MarkiertesItemLöschenToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MarkiertesItemLöschenToolStripMenuItem.Click
         ' The selection is copied first because removing items changes the live SelectedItems
         ' collection while it is being enumerated.
         For Each Item As String In New ArrayList(ListBox_ClipboardHistory.SelectedItems)
